@@ -180,6 +180,7 @@ Public Class frmViewAndAdd
     End Sub
     Private Sub HScrollBarEntries_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBarEntries.Scroll
         Me.EntriesBindingSource.Position = HScrollBarEntries.Value
+        LabelDateTime.Text = DateTimeDateTimePicker.Text
 
     End Sub
 
@@ -191,7 +192,8 @@ Public Class frmViewAndAdd
         End If
         hasChanged = True
         hasAddedEntryWithoutSaving = True
-        EntriesBindingSource.AddNew()
+        EntriesBindingSource.AddNew()("DateTime") = Now
+        EntriesBindingSource.MoveLast()
         DateTimeDateTimePicker.Value = Now
         HScrollBarEntries.Maximum = EntriesBindingSource.Count - 1
 
@@ -248,6 +250,9 @@ Public Class frmViewAndAdd
             Me.EntriesTableAdapter.FillBySearchKeyword(Me.DiaryDataSet.Entries, searchString)
             HScrollBarEntries.Maximum = EntriesBindingSource.Count - 1
             butClearSearch.Visible = True
+        Else
+            Me.EntriesTableAdapter.Fill(Me.DiaryDataSet.Entries)
+            HScrollBarEntries.Maximum = EntriesBindingSource.Count - 1
         End If
 
 

@@ -116,7 +116,7 @@ Public Class frmSettings
     End Sub
 
     Private Sub cmbBackgroundList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBackgroundList.SelectedIndexChanged
-        lblPicLocation.Text = Application.StartupPath & "\backgrounds\" & sender.Text
+        lblPicLocation.Text = Application.StartupPath & "/backgrounds/" & sender.Text
 
         LoadPhoto()
     End Sub

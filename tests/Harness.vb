@@ -40,11 +40,15 @@ Public Module Harness
         Dim stopAt = Now.AddSeconds(seconds)
         Do While Now < stopAt
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                If f.Name = name AndAlso CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)) Then Return f
+                If f.Name = name AndAlso WasShown(f) Then Return f
             Next
             Threading.Thread.Sleep(100)
         Loop
         Throw New TimeoutException("no form " & name)
+    End Function
+
+    Private Function WasShown(ByVal f As Form) As Boolean
+        Return CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
     End Function
 
     Public Function OnUI(Of T)(ByVal f As Form, ByVal work As Func(Of T)) As T
@@ -68,14 +72,14 @@ Public Module Harness
                 End Function)
     End Sub
 
+    ' The newest dialog shown; waits for one up to the given time.
     Public Function Dialog(Optional ByVal seconds As Integer = 20) As Form
         Dim stopAt = Now.AddSeconds(seconds)
-        Do While Now < stopAt
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                If f.GetType.Assembly IsNot GetType(Diary.frmSettings).Assembly AndAlso f.Visible AndAlso f.IsHandleCreated Then Return f
-            Next
+        Do
+            Dim shown = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Assembly IsNot GetType(Diary.frmSettings).Assembly AndAlso WasShown(f)).ToArray
+            If shown.Any Then Return shown.Last
             Threading.Thread.Sleep(100)
-        Loop
+        Loop While Now < stopAt
         Throw New TimeoutException("no dialog")
     End Function
 
@@ -86,7 +90,7 @@ Public Module Harness
                            Dim all = Descendants(d)
                            Dim said = d.Text & "|" & CStr(d.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(d)) &
                                       "|" & String.Join("|", all.OfType(Of Label).Select(Function(l) l.Text))
-                           If typed IsNot Nothing Then all.First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox).Text = typed
+                           If typed IsNot Nothing Then all.First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = typed
                            Dim buttons = all.OfType(Of Button).ToList
                            Dim extra = TryCast(d.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(d), Button())
                            If extra IsNot Nothing Then buttons.AddRange(extra.Where(Function(b) b IsNot Nothing))
@@ -95,7 +99,9 @@ Public Module Harness
                            d.BeginInvoke(New Action(AddressOf target.PerformClick))
                            Return said
                        End Function)
-        Do While Application.OpenForms.Cast(Of Form).Contains(d)
+        Dim stopAt = Now.AddSeconds(20)
+        Do While Application.OpenForms.Cast(Of Form).Contains(d) AndAlso Dialog(0) Is d
+            If Now > stopAt Then Throw New TimeoutException("still open: " & text)
             Threading.Thread.Sleep(50)
         Loop
         Threading.Thread.Sleep(300) ' lets the code after the dialog run before the next step

@@ -5,7 +5,7 @@ Public Class MainWindowTests
         Next
     End Sub
 
-    Private Shared Function Stored(ByVal dir As String) As String()
+    Public Shared Function Stored(ByVal dir As String) As String()
         Return Sql(dir, "SELECT Entry FROM Entries ORDER BY PrimaryKey").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray
     End Function
 
@@ -13,7 +13,7 @@ Public Class MainWindowTests
         Assert.True(result.ExitCode = 0, result.Output)
     End Sub
 
-    Private Shared Function Main() As Form
+    Public Shared Function Main() As Form
         Return WaitFor("frmViewAndAdd")
     End Function
 
@@ -24,6 +24,7 @@ Public Class MainWindowTests
     ' Prints what the main window shows, entry by entry, then exits.
     Public Shared Sub ListEntries()
         Dim main = MainWindowTests.Main()
+        Console.WriteLine(OnUI(main, Function() "opacity: " & main.Opacity & " background: " & main.BackgroundImage.Size.ToString))
         For i = 0 To OnUI(main, Function() CType(main.Controls("HScrollBarEntries"), HScrollBar).Maximum)
             Scroll(main, i)
             Console.WriteLine("entry: " & Shown(main))
@@ -31,7 +32,7 @@ Public Class MainWindowTests
         Click(main, "btnExit")
     End Sub
 
-    Private Shared Sub Scroll(ByVal main As Form, ByVal value As Integer)
+    Public Shared Sub Scroll(ByVal main As Form, ByVal value As Integer)
         OnUI(main, Function()
                        Dim bar = CType(main.Controls("HScrollBarEntries"), HScrollBar)
                        bar.Value = value

@@ -135,13 +135,13 @@ Public Module Harness
 
     ' Runs a scenario (a Shared Sub of a test class) in a child process in dir; returns its exit code and output.
     Public Function Run(ByVal dir As String, ByVal testClass As Type, ByVal scenario As String, ParamArray settings() As String) As (ExitCode As Integer, Output As String)
-        Dim info As New ProcessStartInfo("mono", String.Join(" ", {"Diary.Tests.exe", testClass.Name, scenario}.Concat(settings.Select(Function(s) """" & s & """")))) With {
+        Dim info As New System.Diagnostics.ProcessStartInfo("mono", String.Join(" ", {"Diary.Tests.exe", testClass.Name, scenario}.Concat(settings.Select(Function(s) """" & s & """")))) With {
             .WorkingDirectory = dir, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         info.EnvironmentVariables("HOME") = Path.Combine(dir, "home")
         info.EnvironmentVariables.Remove("XDG_CONFIG_HOME")
         info.EnvironmentVariables.Remove("XDG_DATA_HOME")
         info.EnvironmentVariables("MONO_IOMAP") = "all"
-        Using child = Process.Start(info)
+        Using child = System.Diagnostics.Process.Start(info)
             Dim errors = child.StandardError.ReadToEndAsync()
             Dim text = child.StandardOutput.ReadToEndAsync()
             If Not child.WaitForExit(90000) Then child.Kill()

@@ -4,11 +4,14 @@
 Imports System.Data.Odbc
 Imports System.Reflection
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Module Harness
     <Runtime.InteropServices.DllImport("libc")>
     Private Sub _exit(ByVal status As Integer)
     End Sub
 
+    <STAThread>
     Public Function Main(ByVal args() As String) As Integer
         For Each setting In args.Skip(2).Select(Function(a) a.Split({"="c}, 2))
             Dim settings = Diary.My.MySettings.Default
@@ -39,12 +42,22 @@ Public Module Harness
     Public Function WaitFor(ByVal name As String, Optional ByVal seconds As Integer = 20) As Form
         Dim stopAt = Now.AddSeconds(seconds)
         Do While Now < stopAt
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+            For Each f In OpenForms()
                 If f.Name = name AndAlso WasShown(f) Then Return f
             Next
             Threading.Thread.Sleep(100)
         Loop
         Throw New TimeoutException("no form " & name)
+    End Function
+
+    ' The open forms, read from the driver's thread while the program's thread may change them.
+    Public Function OpenForms() As Form()
+        Do
+            Try
+                Return Application.OpenForms.Cast(Of Form).ToArray
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
     End Function
 
     Private Function WasShown(ByVal f As Form) As Boolean
@@ -72,14 +85,18 @@ Public Module Harness
                 End Function)
     End Sub
 
-    ' The newest dialog shown; waits for one up to the given time.
-    Public Function Dialog(Optional ByVal seconds As Integer = 20) As Form
-        Dim stopAt = Now.AddSeconds(seconds)
-        Do
-            Dim shown = Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Assembly IsNot GetType(Diary.frmSettings).Assembly AndAlso WasShown(f)).ToArray
-            If shown.Any Then Return shown.Last
+    ' The newest dialog shown, if any.
+    Private Function Newest() As Form
+        Return OpenForms().LastOrDefault(Function(f) f.GetType.Assembly IsNot GetType(Diary.frmSettings).Assembly AndAlso WasShown(f))
+    End Function
+
+    Public Function Dialog() As Form
+        Dim stopAt = Now.AddSeconds(20)
+        Do While Now < stopAt
+            Dim f = Newest()
+            If f IsNot Nothing Then Return f
             Threading.Thread.Sleep(100)
-        Loop While Now < stopAt
+        Loop
         Throw New TimeoutException("no dialog")
     End Function
 
@@ -100,7 +117,7 @@ Public Module Harness
                            Return said
                        End Function)
         Dim stopAt = Now.AddSeconds(20)
-        Do While Application.OpenForms.Cast(Of Form).Contains(d) AndAlso Dialog(0) Is d
+        Do While OpenForms().Contains(d) AndAlso Newest() Is d
             If Now > stopAt Then Throw New TimeoutException("still open: " & text)
             Threading.Thread.Sleep(50)
         Loop

@@ -235,6 +235,7 @@ Public Class MainWindowTests
         Click(main, "butEditMode")
         For Each pair In {(100, 100), (300, 200), (600, 500)}
             TypeInto(main, "EntryTextBox", New String("a"c, pair.Item1))
+            Threading.Thread.Sleep(500) ' as a typist's pace: X confirms one resize before the next
             Assert.Equal(New Size(550, pair.Item2), OnUI(main, Function() main.Controls("EntryTextBox").Size))
         Next
         Dim moved = OnUI(main, Function()

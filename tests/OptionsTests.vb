@@ -162,7 +162,7 @@ Public Class OptionsTests
                            Return True
                        End Function)
         Click(settings, "btnCancel")
-        Console.WriteLine("opacity: " & Diary.My.MySettings.Default.windowOpacity & " open: " & Application.OpenForms.Cast(Of Form).Contains(settings))
+        Console.WriteLine("opacity: " & Diary.My.MySettings.Default.windowOpacity & " open: " & OpenForms().Contains(settings))
         Click(MainWindowTests.Main(), "btnExit")
     End Sub
 End Class

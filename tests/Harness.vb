@@ -39,8 +39,8 @@ Public Module Harness
 
     ' ---- child side: the driver ----
 
-    Public Function WaitFor(ByVal name As String, Optional ByVal seconds As Integer = 20) As Form
-        Dim stopAt = Now.AddSeconds(seconds)
+    Public Function WaitFor(ByVal name As String) As Form
+        Dim stopAt = Now.AddSeconds(20)
         Do While Now < stopAt
             For Each f In OpenForms()
                 If f.Name = name AndAlso WasShown(f) Then Return f

@@ -10,7 +10,7 @@ Public Class MainWindowTests
     End Function
 
     Public Shared Sub Passes(ByVal result As (ExitCode As Integer, Output As String))
-        Assert.True(result.ExitCode = 0, result.Output)
+        Assert.True(result.ExitCode = 0 AndAlso Not result.Output.Contains("FAILED:"), result.Output)
     End Sub
 
     Public Shared Function Main() As Form

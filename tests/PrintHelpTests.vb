@@ -23,6 +23,7 @@ Public Class PrintHelpTests
         Assert.Contains("Wednesday January 01, 2020 -9:30 AM", text)
         Assert.Contains(LongEntry.Trim, text)
         Assert.Matches("Pages:\s+[2-9]", tool("pdfinfo", """" & pdf & """"))
+        File.Delete(pdf)
     End Sub
     Public Shared Sub PrintEntry()
         Click(MainWindowTests.Main(), "btnPrint")

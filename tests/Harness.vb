@@ -40,14 +40,18 @@ Public Module Harness
     ' ---- child side: the driver ----
 
     Public Function WaitFor(ByVal name As String) As Form
+        Return Poll(Function() OpenForms().FirstOrDefault(Function(f) f.Name = name AndAlso WasShown(f)), "no form " & name)
+    End Function
+
+    ' Waits up to 20 s for find to give a form.
+    Private Function Poll(ByVal find As Func(Of Form), ByVal missing As String) As Form
         Dim stopAt = Now.AddSeconds(20)
         Do While Now < stopAt
-            For Each f In OpenForms()
-                If f.Name = name AndAlso WasShown(f) Then Return f
-            Next
+            Dim f = find()
+            If f IsNot Nothing Then Return f
             Threading.Thread.Sleep(100)
         Loop
-        Throw New TimeoutException("no form " & name)
+        Throw New TimeoutException(missing)
     End Function
 
     ' The open forms, read from the driver's thread while the program's thread may change them.
@@ -76,6 +80,11 @@ Public Module Harness
         Threading.Thread.Sleep(300)
     End Sub
 
+    ' Raises a control's protected event method (OnScroll, OnKeyDown, ...) as its window messages would.
+    Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As Object)
+        target.GetType.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
+    End Sub
+
     ' Types into a control as a user does: it has the focus while its text changes.
     Public Sub TypeInto(ByVal f As Form, ByVal control As String, ByVal text As String)
         OnUI(f, Function()
@@ -91,13 +100,7 @@ Public Module Harness
     End Function
 
     Public Function Dialog() As Form
-        Dim stopAt = Now.AddSeconds(20)
-        Do While Now < stopAt
-            Dim f = Newest()
-            If f IsNot Nothing Then Return f
-            Threading.Thread.Sleep(100)
-        Loop
-        Throw New TimeoutException("no dialog")
+        Return Poll(AddressOf Newest, "no dialog")
     End Function
 
     ' Answers the next dialog: types the text, if any, into its first text box, clicks the button; returns what it said.

@@ -25,18 +25,23 @@ Public Class MainWindowTests
     Public Shared Sub ListEntries()
         Dim main = MainWindowTests.Main()
         Console.WriteLine(OnUI(main, Function() "opacity: " & main.Opacity & " background: " & main.BackgroundImage.Size.ToString))
-        For i = 0 To OnUI(main, Function() CType(main.Controls("HScrollBarEntries"), HScrollBar).Maximum)
+        For i = 0 To Count(main) - 1
             Scroll(main, i)
             Console.WriteLine("entry: " & Shown(main))
         Next
         Click(main, "btnExit")
     End Sub
 
+    ' How many entries the scroll bar moves through.
+    Private Shared Function Count(ByVal main As Form) As Integer
+        Return OnUI(main, Function() CType(main.Controls("HScrollBarEntries"), HScrollBar).Maximum + 1)
+    End Function
+
     Public Shared Sub Scroll(ByVal main As Form, ByVal value As Integer)
         OnUI(main, Function()
                        Dim bar = CType(main.Controls("HScrollBarEntries"), HScrollBar)
                        bar.Value = value
-                       GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, {New ScrollEventArgs(ScrollEventType.ThumbPosition, value)})
+                       Raise(bar, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, value))
                        Return True
                    End Function)
     End Sub
@@ -175,16 +180,18 @@ Public Class MainWindowTests
     End Sub
     Public Shared Sub SearchAndClear()
         Dim main = MainWindowTests.Main()
-        Dim count = Function() OnUI(main, Function() CType(main.Controls("HScrollBarEntries"), HScrollBar).Maximum + 1)
         TypeInto(main, "txtSearch", "apple")
-        OnUI(main, Function() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.Controls("txtSearch"), {New KeyEventArgs(Keys.Enter)}))
+        OnUI(main, Function()
+                       Raise(main.Controls("txtSearch"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                       Return True
+                   End Function)
         Threading.Thread.Sleep(300)
-        Console.WriteLine("after Enter: " & count())
+        Console.WriteLine("after Enter: " & Count(main))
         TypeInto(main, "txtSearch", "nana")
         Click(main, "butSearch")
-        Console.WriteLine("after button: " & count())
+        Console.WriteLine("after button: " & Count(main))
         Click(main, "butClearSearch")
-        Console.WriteLine("after clear: " & count())
+        Console.WriteLine("after clear: " & Count(main))
         Click(main, "btnExit")
     End Sub
 
@@ -203,7 +210,7 @@ Public Class MainWindowTests
         TypeInto(main, "txtSearch", "apple")
         Click(main, "butSearch")
         Answer("OK")
-        Console.WriteLine("entries: " & OnUI(main, Function() CType(main.Controls("HScrollBarEntries"), HScrollBar).Maximum + 1))
+        Console.WriteLine("entries: " & Count(main))
         Click(main, "btnExit")
         Answer("No")
     End Sub
@@ -220,7 +227,7 @@ Public Class MainWindowTests
         Dim main = MainWindowTests.Main()
         Click(main, "butWriteNew")
         TypeInto(main, "EntryTextBox", "kept on exit")
-        main.BeginInvoke(New Action(Sub() GetType(Form).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {Keys.Escape})))
+        main.BeginInvoke(New Action(Sub() Raise(main, "ProcessDialogKey", Keys.Escape)))
         Answer("Yes")
     End Sub
 
@@ -240,10 +247,9 @@ Public Class MainWindowTests
         Next
         Dim moved = OnUI(main, Function()
                                    Dim start = main.Location
-                                   Dim raise = Sub(name As String, x As Integer, y As Integer) GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
-                                   raise("OnMouseDown", 300, 600)
-                                   raise("OnMouseMove", 340, 620)
-                                   raise("OnMouseUp", 340, 620)
+                                   Raise(main, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 300, 600, 0))
+                                   Raise(main, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 1, 340, 620, 0))
+                                   Raise(main, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 340, 620, 0))
                                    Return main.Location - New Size(start)
                                End Function)
         Assert.Equal(New Point(40, 20), moved)

@@ -44,7 +44,7 @@ Public Class OptionsTests
         Dim tick = Sub() settings.BeginInvoke(New Action(Sub()
                                                               Dim box = CType(settings.Controls("chkPassword"), CheckBox)
                                                               box.Checked = True
-                                                              GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                                                              Raise(box, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                                                           End Sub))
         tick()
         Answer("OK", "")

@@ -27,7 +27,7 @@ Public Class ReportViewer
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         If PrintDialog1.ShowDialog() = DialogResult.OK Then
-            PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController 'the preview leaves its own controller behind
+            PrintDocument1.PrintController = New StandardPrintController 'the preview leaves its own controller behind
             PrintDocument1.Print()
         End If
     End Sub

@@ -1,12 +1,11 @@
 Imports Diary.Tests.MainWindowTests
 
 Public Class PrintHelpTests
-    Private Const LongEntry As String = "Today we went to the harbour. "
-
     <Fact>
     Public Sub PrintSendsDateAndTextOverPages()
         Dim dir = NewCopy()
-        Seed(dir, String.Concat(Enumerable.Repeat(LongEntry, 300)))
+        Dim words = Enumerable.Range(1, 1200).Select(Function(i) "w" & i).ToArray
+        Seed(dir, String.Join(" ", words))
         Dim pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim started = Date.Now.AddSeconds(-1)
         Passes(Run(dir, GetType(PrintHelpTests), NameOf(PrintEntry)))
@@ -21,8 +20,11 @@ Public Class PrintHelpTests
         Dim tool = Function(name As String, args As String) System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(name, args) With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd
         Dim text = tool("pdftotext", """" & pdf & """ -")
         Assert.Contains("Wednesday January 01, 2020 -9:30 AM", text)
-        Assert.Contains(LongEntry.Trim, text)
-        Assert.Matches("Pages:\s+[2-9]", tool("pdfinfo", """" & pdf & """"))
+        Assert.Empty(words.Except(text.Split()))
+        ' Each page's first line lies at the 1-inch top margin (72 pt), as in the preview.
+        Dim tops = Regex.Matches(tool("pdftotext", "-bbox """ & pdf & """ -"), "<page.*\s*<word xMin=""[\d.]+"" yMin=""(\d+)").Cast(Of Match).Select(Function(m) CInt(m.Groups(1).Value)).ToList
+        Assert.InRange(tops.Count, 2, 9)
+        Assert.All(tops, Sub(top) Assert.InRange(top, 72, 76))
         File.Delete(pdf)
     End Sub
     Public Shared Sub PrintEntry()

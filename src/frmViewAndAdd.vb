@@ -91,11 +91,11 @@ Public Class frmViewAndAdd
         Try
             If My.Settings.BackgroundFile.Length = 0 Then
                 Dim theBackground As New Bitmap(Application.StartupPath & "/backgrounds/Fire.jpg")
-                Me.BackgroundImage = theBackground
+                Me.BackgroundImage = New Bitmap(theBackground) 'a 32-bit copy: Mono leaves the transparent buttons over a 24-bit picture undrawn
                 Me.BackgroundImageLayout = ImageLayout.Center
             Else
                 Dim theUserBackground As New Bitmap(My.Settings.BackgroundFile.ToString, True)
-                Me.BackgroundImage = theUserBackground
+                Me.BackgroundImage = New Bitmap(theUserBackground)
                 Me.BackgroundImageLayout = ImageLayout.Center
             End If
         Catch exa As ArgumentException

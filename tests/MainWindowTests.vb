@@ -24,13 +24,28 @@ Public Class MainWindowTests
     ' Prints what the main window shows, entry by entry, then exits.
     Public Shared Sub ListEntries()
         Dim main = MainWindowTests.Main()
-        Console.WriteLine(OnUI(main, Function() "opacity: " & main.Opacity & " background: " & main.BackgroundImage.Size.ToString))
+        Console.WriteLine(OnUI(main, Function() "opacity: " & main.Opacity & " background: " & main.BackgroundImage.Size.ToString) & " text pixels: " & WhitePixels(main.Controls("butWriteNew")))
         For i = 0 To Count(main) - 1
             Scroll(main, i)
             Console.WriteLine("entry: " & Shown(main))
         Next
         Click(main, "btnExit")
     End Sub
+
+    ' How many white pixels (a button's text) a user sees on the control, waiting up to 5 s for them to be drawn.
+    Private Shared Function WhitePixels(ByVal control As Control) As Integer
+        Dim box = OnUI(control.FindForm, Function() control.RectangleToScreen(control.ClientRectangle))
+        Dim white As Integer
+        Using shot As New Bitmap(box.Width, box.Height), screen = Graphics.FromImage(shot)
+            For i = 1 To 50
+                screen.CopyFromScreen(box.Location, Point.Empty, box.Size)
+                white = Enumerable.Range(0, box.Width * box.Height).Count(Function(p) shot.GetPixel(p Mod box.Width, p \ box.Width).GetBrightness > 0.9)
+                If white > 0 Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+        End Using
+        Return white
+    End Function
 
     ' How many entries the scroll bar moves through.
     Private Shared Function Count(ByVal main As Form) As Integer

@@ -3,6 +3,8 @@ Public Class ReportViewer
     Private entryText As String
     Private textToPrint As String
     Private printFont As New Font("Georgia", 11.0!)
+    'GenericTypographic's settings in a format of its own: under Mono, a DateTimePicker once shown changes the shared GenericTypographic to NoWrap
+    Private printFormat As New StringFormat(StringFormatFlags.FitBlackBox Or StringFormatFlags.LineLimit Or StringFormatFlags.NoClip) With {.Trimming = StringTrimming.None}
 
     Private Sub ReportViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.EntriesTableAdapter.Fill(Me.DiaryDataSet.Entries)
@@ -19,8 +21,8 @@ Public Class ReportViewer
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim charactersOnPage As Integer
         Dim linesPerPage As Integer
-        e.Graphics.MeasureString(textToPrint, printFont, e.MarginBounds.Size, StringFormat.GenericTypographic, charactersOnPage, linesPerPage)
-        e.Graphics.DrawString(textToPrint, printFont, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
+        e.Graphics.MeasureString(textToPrint, printFont, e.MarginBounds.Size, printFormat, charactersOnPage, linesPerPage)
+        e.Graphics.DrawString(textToPrint, printFont, Brushes.Black, e.MarginBounds, printFormat)
         textToPrint = textToPrint.Substring(charactersOnPage)
         e.HasMorePages = textToPrint.Length > 0
     End Sub

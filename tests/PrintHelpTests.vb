@@ -28,7 +28,10 @@ Public Class PrintHelpTests
         File.Delete(pdf)
     End Sub
     Public Shared Sub PrintEntry()
-        Click(MainWindowTests.Main(), "btnPrint")
+        Dim main = MainWindowTests.Main()
+        Click(main, "butEditMode")
+        Click(main, "butEditMode")
+        Click(main, "btnPrint")
         Click(WaitFor("ReportViewer"), "btnPrint")
         Answer("OK")
         Environment.Exit(0)

@@ -90,11 +90,11 @@ Public Class frmSettings
             My.Computer.FileSystem.CreateDirectory(_stApplicationPath & "\backup") 'create the directory if none
             My.Computer.FileSystem.CopyFile(_stApplicationPath & "\" & "diary.mdb", _stApplicationPath & "\backup\" & "backup-diary.mdb", Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
             My.Computer.FileSystem.CopyFile(_stDatabaseFilename, _stApplicationPath & "\" & "diary.mdb", Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+            MsgBox("Please restart the Personal Diary program.", MsgBoxStyle.SystemModal)
+            End
         Catch ex As Exception
             MsgBox("Can't restore the database file" & vbNewLine & ex.Message)
         End Try
-        MsgBox("Please restart the Personal Diary program.", MsgBoxStyle.SystemModal)
-        End
     End Sub
 
     Private Sub btnBackupDatabase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackupDatabase.Click
@@ -109,10 +109,10 @@ Public Class frmSettings
             Dim _stDatabaseFilename As String
             _stDatabaseFilename = SaveFileDialog1.FileName.ToString
             My.Computer.FileSystem.CopyFile(_stApplicationPath & "\" & "diary.mdb", _stDatabaseFilename, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+            MsgBox("Database copy made.", MsgBoxStyle.SystemModal)
         Catch ex As Exception
             MsgBox("Can't copy the database file" & vbNewLine & ex.Message)
         End Try
-        MsgBox("Database copy made.", MsgBoxStyle.SystemModal)
     End Sub
 
     Private Sub cmbBackgroundList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbBackgroundList.SelectedIndexChanged

@@ -67,6 +67,8 @@ Public Class OptionsTests
         Dim result = Run(dir, GetType(OptionsTests), NameOf(Backup))
         Passes(result)
         Assert.Contains("Database copy made.", result.Output)
+        Assert.Contains("Can't copy the database file", result.Output)
+        Assert.Contains("open after error: 2", result.Output)
         Assert.Equal(File.ReadAllBytes(Path.Combine(dir, "diary.mdb")), File.ReadAllBytes(Path.Combine(Home(dir), "copy.mdb")))
     End Sub
     Public Shared Sub Backup()
@@ -75,6 +77,11 @@ Public Class OptionsTests
         Answer("OK")
         Answer("Save", Path.Combine(Environment.GetEnvironmentVariable("HOME"), "copy.mdb"))
         Answer("OK")
+        Click(settings, "btnBackupDatabase")
+        Answer("OK")
+        Answer("Save", "/proc/copy.mdb") ' a folder no one can write to
+        Answer("OK")
+        Console.WriteLine("open after error: " & OpenForms().Length)
         Click(settings, "btnCancel")
         Click(MainWindowTests.Main(), "btnExit")
     End Sub
@@ -89,6 +96,8 @@ Public Class OptionsTests
         Dim before = File.ReadAllBytes(Path.Combine(dir, "diary.mdb"))
         Dim result = Run(dir, GetType(OptionsTests), NameOf(Restore))
         Passes(result)
+        Assert.Contains("Can't restore the database file", result.Output)
+        Assert.Contains("open after error: 2", result.Output)
         Assert.Contains("Please restart the Personal Diary program.", result.Output)
         Assert.DoesNotContain("main window", result.Output)
         Assert.Equal(before, File.ReadAllBytes(Path.Combine(dir, "backup", "backup-diary.mdb")))
@@ -98,6 +107,11 @@ Public Class OptionsTests
         Dim settings = Options()
         Click(settings, "btnRestoreDatabase")
         Answer("Cancel")
+        Click(settings, "btnRestoreDatabase")
+        Answer("OK")
+        Answer("Open", Path.Combine(Environment.CurrentDirectory, "diary.mdb")) ' the open diary itself: the copy fails
+        Answer("OK")
+        Console.WriteLine("open after error: " & OpenForms().Length)
         Click(settings, "btnRestoreDatabase")
         Answer("OK")
         Answer("Open", Path.Combine(Environment.GetEnvironmentVariable("HOME"), "other.mdb"))

@@ -217,7 +217,7 @@ Public Class frmViewAndAdd
 
         Dim msg As New MsgBoxResult
         msg = MsgBox(msgToDisplay & ControlChars.NewLine & msgToDisplaySpanish, MsgBoxStyle.YesNo, msgCaption & msgCaptionSpanish)
-        If msg = MsgBoxResult.Yes Then
+        If msg = MsgBoxResult.Yes And EntriesBindingSource.Count > 0 Then
             EntriesBindingSource.RemoveCurrent()
             hasChanged = True
             hasDeletedItemWithoutSaving = True

@@ -72,10 +72,15 @@ Public Module Harness
         Return CType(f.Invoke(work), T)
     End Function
 
+    ' Clicks a button; what its handler throws, which would end the program, is reported (BeginInvoke keeps it).
     Public Sub Click(ByVal f As Form, ByVal control As String)
         f.BeginInvoke(New Action(Sub()
-                                     f.Controls(control).Focus()
-                                     CType(f.Controls(control), Button).PerformClick()
+                                     Try
+                                         f.Controls(control).Focus()
+                                         CType(f.Controls(control), Button).PerformClick()
+                                     Catch ex As Exception
+                                         Console.WriteLine("FAILED: " & ex.ToString)
+                                     End Try
                                  End Sub))
         Threading.Thread.Sleep(300)
     End Sub

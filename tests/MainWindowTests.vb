@@ -180,7 +180,12 @@ Public Class MainWindowTests
         Click(main, "butErase")
         Answer("Yes")
         Click(main, "butSaveChanges")
+        Click(main, "butErase")
+        Answer("Yes")
+        Click(main, "butErase") ' with no entry left
+        Answer("Yes")
         Click(main, "btnExit")
+        Answer("No")
     End Sub
 
     <Fact>

@@ -22,7 +22,9 @@ Public Class frmSettings
     Private Sub LoadPhoto()
         Try
             If My.Computer.FileSystem.FileExists(lblPicLocation.Text) Then
+                Dim oldImage As Image = picPreview.Image
                 picPreview.Image = System.Drawing.Image.FromFile(lblPicLocation.Text)
+                If oldImage IsNot Nothing Then oldImage.Dispose() 'let go of the earlier picture's file
                 Dim iAspectRatio As Double
                 Dim oImageSize As Size = picPreview.Image.Size
                 iAspectRatio = oImageSize.Height / oImageSize.Width
@@ -51,7 +53,9 @@ Public Class frmSettings
     End Sub
 
     Private Sub btnPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPassword.Click
+        Dim wasRequired As Boolean = chkPassword.Checked
         ChangePassword()
+        chkPassword.Checked = wasRequired 'cancelling a new password keeps the requirement as it was
     End Sub
 
     Private Sub ChangePassword()

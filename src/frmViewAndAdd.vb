@@ -124,6 +124,9 @@ Public Class frmViewAndAdd
         Dim g As Graphics = CreateGraphics()
         g.DrawPath(p, gp)
         g.SetClip(rgn, CombineMode.Replace)
+        g.Dispose()
+        p.Dispose()
+        gp.Dispose()
 
         Me.Region = rgn
 

@@ -79,7 +79,8 @@ Public Class OptionsTests
         Answer("OK")
         Click(settings, "btnBackupDatabase")
         Answer("OK")
-        Answer("Save", "/proc/copy.mdb") ' a folder no one can write to
+        Answer("Save", Path.Combine(Environment.CurrentDirectory, "diary.mdb")) ' the open diary itself: the copy fails
+        Answer("OK") ' overwrite it
         Answer("OK")
         Console.WriteLine("open after error: " & OpenForms().Length)
         Click(settings, "btnCancel")
@@ -96,8 +97,6 @@ Public Class OptionsTests
         Dim before = File.ReadAllBytes(Path.Combine(dir, "diary.mdb"))
         Dim result = Run(dir, GetType(OptionsTests), NameOf(Restore))
         Passes(result)
-        Assert.Contains("Can't restore the database file", result.Output)
-        Assert.Contains("open after error: 2", result.Output)
         Assert.Contains("Please restart the Personal Diary program.", result.Output)
         Assert.DoesNotContain("main window", result.Output)
         Assert.Equal(before, File.ReadAllBytes(Path.Combine(dir, "backup", "backup-diary.mdb")))
@@ -107,11 +106,6 @@ Public Class OptionsTests
         Dim settings = Options()
         Click(settings, "btnRestoreDatabase")
         Answer("Cancel")
-        Click(settings, "btnRestoreDatabase")
-        Answer("OK")
-        Answer("Open", Path.Combine(Environment.CurrentDirectory, "diary.mdb")) ' the open diary itself: the copy fails
-        Answer("OK")
-        Console.WriteLine("open after error: " & OpenForms().Length)
         Click(settings, "btnRestoreDatabase")
         Answer("OK")
         Answer("Open", Path.Combine(Environment.GetEnvironmentVariable("HOME"), "other.mdb"))

@@ -88,9 +88,9 @@ Public Class frmSettings
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
         Try
             Dim _stApplicationPath As String
-            _stApplicationPath = My.Application.Info.DirectoryPath.ToString
+            _stApplicationPath = My.Application.Info.DirectoryPath
             Dim _stDatabaseFilename As String
-            _stDatabaseFilename = OpenFileDialog1.FileName.ToString
+            _stDatabaseFilename = OpenFileDialog1.FileName
             My.Computer.FileSystem.CreateDirectory(_stApplicationPath & "\backup") 'create the directory if none
             My.Computer.FileSystem.CopyFile(_stApplicationPath & "\" & "diary.mdb", _stApplicationPath & "\backup\" & "backup-diary.mdb", Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
             My.Computer.FileSystem.CopyFile(_stDatabaseFilename, _stApplicationPath & "\" & "diary.mdb", Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
@@ -109,9 +109,9 @@ Public Class frmSettings
     Private Sub SaveFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog1.FileOk
         Try
             Dim _stApplicationPath As String
-            _stApplicationPath = My.Application.Info.DirectoryPath.ToString
+            _stApplicationPath = My.Application.Info.DirectoryPath
             Dim _stDatabaseFilename As String
-            _stDatabaseFilename = SaveFileDialog1.FileName.ToString
+            _stDatabaseFilename = SaveFileDialog1.FileName
             My.Computer.FileSystem.CopyFile(_stApplicationPath & "\" & "diary.mdb", _stDatabaseFilename, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
             MsgBox("Database copy made.", MsgBoxStyle.SystemModal)
         Catch ex As Exception
@@ -127,12 +127,12 @@ Public Class frmSettings
 
     Private Sub btnBroweBackground_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBroweBackground.Click
         If OpenFilePhoto.ShowDialog() = DialogResult.OK Then
-            lblPicLocation.Text = OpenFilePhoto.FileName.ToString
+            lblPicLocation.Text = OpenFilePhoto.FileName
             LoadPhoto()
         End If
     End Sub
 
     Private Sub lblPicLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblPicLocation.Click
-        MsgBox(sender.text.ToString)
+        MsgBox(sender.Text)
     End Sub
 End Class

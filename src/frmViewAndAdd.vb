@@ -51,8 +51,7 @@ Public Class frmViewAndAdd
             Dim msgToDisplay As String = "Would you like to save the changes made during this session?  This includes deletions, additions, and changes made."
             Dim msgCaption As String = "Save Changes"
 
-            Dim result As New MsgBoxResult
-            result = MsgBox(msgToDisplay, MsgBoxStyle.YesNo, msgCaption)
+            Dim result As MsgBoxResult = MsgBox(msgToDisplay, MsgBoxStyle.YesNo, msgCaption)
             If result = MsgBoxResult.Yes Then
                 Save()
             End If
@@ -74,7 +73,7 @@ Public Class frmViewAndAdd
         End If
 
 
-        Me.Opacity = My.Settings.windowOpacity.ToString
+        Me.Opacity = My.Settings.windowOpacity
 
 
         Try
@@ -94,7 +93,7 @@ Public Class frmViewAndAdd
                 Me.BackgroundImage = New Bitmap(theBackground) 'a 32-bit copy: Mono leaves the transparent buttons over a 24-bit picture undrawn
                 Me.BackgroundImageLayout = ImageLayout.Center
             Else
-                Dim theUserBackground As New Bitmap(My.Settings.BackgroundFile.ToString, True)
+                Dim theUserBackground As New Bitmap(My.Settings.BackgroundFile, True)
                 Me.BackgroundImage = New Bitmap(theUserBackground)
                 Me.BackgroundImageLayout = ImageLayout.Center
             End If
@@ -218,8 +217,7 @@ Public Class frmViewAndAdd
         Dim msgToDisplaySpanish As String = "¿Le gustaria borrar esta?"
         Dim msgCaptionSpanish As String = "Borrar Entrarda"
 
-        Dim msg As New MsgBoxResult
-        msg = MsgBox(msgToDisplay & ControlChars.NewLine & msgToDisplaySpanish, MsgBoxStyle.YesNo, msgCaption & msgCaptionSpanish)
+        Dim msg As MsgBoxResult = MsgBox(msgToDisplay & ControlChars.NewLine & msgToDisplaySpanish, MsgBoxStyle.YesNo, msgCaption & msgCaptionSpanish)
         If msg = MsgBoxResult.Yes And EntriesBindingSource.Count > 0 Then
             EntriesBindingSource.RemoveCurrent()
             hasChanged = True
@@ -245,7 +243,7 @@ Public Class frmViewAndAdd
             Exit Sub
         End If
 
-        Dim searchString As String = txtSearch.Text.ToString
+        Dim searchString As String = txtSearch.Text
         If Not searchString Is "" Then
             searchString &= "%" 'ending delimeter
             searchString = "%" & searchString  'starting delimeter
@@ -261,7 +259,7 @@ Public Class frmViewAndAdd
 
     End Sub
     Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
-        If e.KeyCode = 13 Then 'Keys.ENTER =13
+        If e.KeyCode = Keys.Enter Then
             butSearch.PerformClick()
         End If
     End Sub
